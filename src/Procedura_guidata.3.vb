@@ -74,6 +74,7 @@ Partial Public Class Procedura_guidata
     Dim ra_tent As Integer = 0
     Dim ra_newAddr As Boolean = True
     Dim offline As Boolean = False
+    Dim TestCfg_EseguiResetZ170 As Boolean = False
 
     Friend WithEvents PictureBoxAllarme2 As System.Windows.Forms.PictureBox
     Friend WithEvents picLedErroreRangeDOWN As System.Windows.Forms.PictureBox

@@ -326,7 +326,7 @@ Partial Public Class Procedura_guidata
     ''' <summary>
     ''' Applies the same index mapping as output 1, to the output 2 controls.
     ''' </summary>
-    Private Sub ComboBoxAlarmType2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxAlarmType2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxAlarmType2.SelectedIndexChanged
 
         ' Any index other than 0, 1 or 2, including -1, disables the output 2 group box.
         If ComboBoxAlarmType2.SelectedIndex = 0 Then
@@ -442,7 +442,7 @@ Partial Public Class Procedura_guidata
 
     End Sub
 
-    Private Sub ComboBoxFail_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxFail_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFail.SelectedIndexChanged
         ' Only index 0 disables the range group. Any other index, including -1 with no selection,
         ' enables it.
         If ComboBoxFail.SelectedIndex = 0 Then
