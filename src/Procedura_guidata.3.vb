@@ -101,6 +101,7 @@ Partial Public Class Procedura_guidata
                     Me.btnAvanti.Enabled = False
                     Me.btnIndietro.Enabled = False
                     nuovaTab()
+                    Exit Sub
                 End If
 
                 Dim arryVal() As Integer = New Integer(4) {}

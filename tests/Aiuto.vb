@@ -12,6 +12,29 @@ Module Aiuto
         Return f
     End Function
 
+    ''' <summary>Connects the wizard to the instrument with the automatic search: page 7.</summary>
+    Sub Connetti(ByVal f As Procedura_guidata)
+        f.btnAvanti.PerformClick()
+        f.btnRicercaAut.PerformClick()
+        Assert.True(Attendi(Function() Pagina(f) Is f.btnNuovaCfg.Parent))
+    End Sub
+
+    ''' <summary>
+    ''' The instrument stand-in on the device side of the line of stubs/z113-line, with the given
+    ''' register options, until disposed.
+    ''' </summary>
+    Class Strumento
+        Implements IDisposable
+
+        Sub New(ByVal ParamArray opzioni() As String)
+            Z113.Strumento.Avvia(Environment.GetEnvironmentVariable("Z113_DEVICE"), opzioni)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Z113.Strumento.Ferma()
+        End Sub
+    End Class
+
     ''' <summary>The page the wizard shows.</summary>
     Function Pagina(ByVal f As Procedura_guidata) As TabPage
         Return f.Tab.TabPages(0)
