@@ -26,7 +26,7 @@ Public Class frmSelezioneLinguaggio
         MaximizeBox = False
         MinimizeBox = False
         ShowInTaskbar = False
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         Size = New Size(260, 180)
     End Sub
 

@@ -92,13 +92,15 @@ Module Aiuto
     ''' <summary>
     ''' While it lives, answers each message box that opens with the next answer (OK when True,
     ''' Cancel when False, OK once the answers run out) and keeps its text in Messaggi; a file
-    ''' dialog gets File as its file name and is confirmed.
+    ''' dialog gets File as its file name, the language dialog the language at index Lingua, and
+    ''' both are confirmed.
     ''' </summary>
     Class Risponditore
         Implements IDisposable
 
         Public ReadOnly Messaggi As New List(Of String)
         Public File As String
+        Public Lingua As Integer
         Private ReadOnly risposte() As Boolean
         Private WithEvents orologio As New Timer With {.Interval = 50, .Enabled = True}
 
@@ -118,6 +120,10 @@ Module Aiuto
             For Each dialogo In Application.OpenForms.OfType(Of Form)().Where(Function(d) d.Visible AndAlso d.GetType().Name = "DialogForm").ToList()
                 dialogo.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = File
                 dialogo.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+            Next
+            For Each dialogo In Application.OpenForms.OfType(Of frmSelezioneLinguaggio)().Where(Function(d) d.Visible).ToList()
+                dialogo.Controls.OfType(Of ListBox)().First().SelectedIndex = Lingua
+                dialogo.AcceptButton.PerformClick()
             Next
         End Sub
 

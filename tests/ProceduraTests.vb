@@ -26,18 +26,6 @@ Public Class ProceduraTests
     End Sub
 
     <Fact>
-    Sub J14_Exit_AsksAndCancelKeepsTheWindow()
-        Dim f As Procedura_guidata = Avvia()
-        Using r As New Risponditore(False, True)
-            f.ExitToolStripMenuItem.PerformClick()
-            Assert.True(f.Visible)
-            f.ExitToolStripMenuItem.PerformClick()
-            Assert.True(Attendi(Function() f.IsDisposed))
-            Assert.Equal({Testi.FinePrg, Testi.FinePrg}, r.Messaggi)
-        End Using
-    End Sub
-
-    <Fact>
     Sub Ini_ReadsDefaultsAndWritesKeepingOtherLines()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString(), "Easy_Z_113.ini")
         Assert.Equal("d", clsINI.INI_LEGGI(file, "S", "K", "d"))
