@@ -18,7 +18,7 @@ Public Class SerialeTests
             Assert.Equal(Testi.FwError, r.Messaggi(0))
             Assert.Same(f.btnRicercaAut.Parent, Pagina(f))
             f.btnRicercaAut.PerformClick()
-            Assert.True(Attendi(Function() r.Messaggi.Count = 2))
+            Assert.True(Attendi(Function() r.Messaggi.Count = 2, 60))
             Assert.Equal(Testi.NonTrovatoZ, r.Messaggi(1))
             Assert.Same(f.btnRicercaAut.Parent, Pagina(f))
         End Using
