@@ -417,7 +417,7 @@ Partial Public Class Procedura_guidata
             End If
             ' High byte goes to output 1 and low byte to output 2, mirroring the packing of
             ' register 3 in sendModbus.
-            ComboBoxOutType1.SelectedIndex = reply(0) / 256
+            ComboBoxOutType1.SelectedIndex = reply(0) \ 256
             ComboBoxOutType2.SelectedIndex = CInt(reply(0) And &HFF)
 
             reply = mRtu.Read_Holding_Registers(4, 1)
@@ -425,7 +425,7 @@ Partial Public Class Procedura_guidata
                 rcvModbusError(Nothing)
                 Return False
             End If
-            ComboBox_ColdJunction.SelectedIndex = reply(0) / 256
+            ComboBox_ColdJunction.SelectedIndex = reply(0) \ 256
             TrackBar_Filtraggio.Value = CInt(reply(0) And &HFF)
             pBar2.Value = 28
 
@@ -435,7 +435,7 @@ Partial Public Class Procedura_guidata
                 Return False
             End If
 
-            ComboBox_Reiezione.SelectedIndex = reply(0) / 256
+            ComboBox_Reiezione.SelectedIndex = reply(0) \ 256
             ' Decodes the same bits that sendModbus packs into register 5. Any set bit selects
             ' index 1.
             If (reply(0) And 4) <> 0 Then
@@ -467,7 +467,7 @@ Partial Public Class Procedura_guidata
                 rcvModbusError(Nothing)
                 Return False
             End If
-            ComboBoxAlarmType1.SelectedIndex = reply(0) / 256
+            ComboBoxAlarmType1.SelectedIndex = reply(0) \ 256
             ComboBoxAlarmType2.SelectedIndex = CInt(reply(0) And &HFF)
 
 

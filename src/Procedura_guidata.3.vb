@@ -7,7 +7,7 @@ Imports System.Reflection
 Partial Public Class Procedura_guidata
     Inherits Form
 
-    Public Declare Ansi Function GetActiveWindow Lib "user32.dll" () As Int64
+    Public Declare Ansi Function GetActiveWindow Lib "user32.dll" () As IntPtr
 
     '---------------------
     ' COSTANTI
@@ -60,7 +60,7 @@ Partial Public Class Procedura_guidata
     Dim Rejection_Burn As Integer = 0 ' per la compatibilit� con Easy_Z_113
 
 
-    Dim finestra_applicazione As Int64 = 0
+    Dim finestra_applicazione As IntPtr = IntPtr.Zero
     Private VALIs(-1) As Int32
     Private dimVALIS As Int32 = 0
     Private wkdir As String = ""
@@ -83,14 +83,14 @@ Partial Public Class Procedura_guidata
 #Region "FINESTRE GUI"
 
     Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
-        Dim finestra_attuale As Int64 = 0
+        Dim finestra_attuale As IntPtr = IntPtr.Zero
         ' Polling runs only while this application's window is the active one, so the device is
         ' not queried while the user works elsewhere.
         finestra_attuale = GetActiveWindow()
         If finestra_applicazione = finestra_attuale Then
             Try
                 'Controllo se la comunicazione ModBUS � ancora attiva
-                If Not checkConnected(ricautComs(ricautIndCom), 9600, 0, 1) Then
+                If Not checkConnected(ricautComs(ricautIndCom), 9600, 0, ricautAddr) Then
                     ' On lost communication, polling stops and the wizard returns to stato 1 with
                     ' both navigation buttons disabled.
                     Timer4.Stop()
@@ -112,6 +112,7 @@ Partial Public Class Procedura_guidata
 
                 If arryVal.Length = 0 Then
                     rcvModbusError(Nothing)
+                    Exit Sub
                 End If
                 ' Setting an index beyond the combo's item count throws, which the Catch below
                 ' handles by closing the port.
@@ -356,11 +357,12 @@ Partial Public Class Procedura_guidata
     Private Sub checkVersione()
         Dim versione As Version = Nothing
         Dim url As String = ""
+        Dim reader As XmlTextReader = Nothing
 
         Try
             'Lettura del link da cui scaricare l'eventuale aggiornamento
             Dim urlUpdate As String = clsINI.INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
-            Dim reader As New XmlTextReader(urlUpdate)
+            reader = New XmlTextReader(urlUpdate)
             ' No resolver, so DTDs and external entities referenced by the downloaded XML are not
             ' fetched.
             reader.XmlResolver = Nothing
@@ -388,7 +390,9 @@ Partial Public Class Procedura_guidata
             End If
             reader.Close()
             '-----------------------------
-            If Assembly.GetExecutingAssembly().GetName().Version.CompareTo(versione) < 0 Then
+            If versione Is Nothing Then
+                visualizzaMsgErrore(My.Resources.Aggiornamento, Nothing)
+            ElseIf Assembly.GetExecutingAssembly().GetName().Version.CompareTo(versione) < 0 Then
                 If visualizzaConfermaMsg(My.Resources.nuovaVersione) Then
                     ' Only http and https addresses are passed to Process.Start; any other scheme
                     ' or a local path from the feed is not launched.
@@ -401,7 +405,10 @@ Partial Public Class Procedura_guidata
             End If
         Catch ex As Exception
             ' A missing update URL, a network failure or an unreadable feed all end here with an
-            ' error message.
+            ' error message, and the reader is closed.
+            If reader IsNot Nothing Then
+                reader.Close()
+            End If
             visualizzaMsgErrore(My.Resources.Aggiornamento, ex)
         End Try
     End Sub

@@ -334,9 +334,9 @@ Partial Public Class Procedura_guidata
             Dim lettura_fw() As Int32 = New Int32() {}
             lettura_fw = mRtu.Read_Holding_Registers(0, 1)
             If lettura_fw.Length = 1 Then
-                ' Register 0 identifies the instrument. The reply matches when its value divided
-                ' by 256 rounds to 89, for example 22784 (89 × 256).
-                If CInt(lettura_fw(0) / 256) = 89 Then ' se true indica che si è trovato lo strumento sul canale
+                ' Register 0 identifies the instrument. The reply matches when its high byte is
+                ' 89, for example 22784 (89 × 256).
+                If lettura_fw(0) \ 256 = 89 Then ' se true indica che si è trovato lo strumento sul canale
                     Return True
                 End If
             End If
@@ -388,7 +388,7 @@ Partial Public Class Procedura_guidata
                 End If
             End If
             mCom.Serial_Close()
-            Return True
+            Return False
         Catch ex As Exception
             If mCom.Serial_isOpen Then
                 mCom.Serial_Close()
@@ -523,8 +523,16 @@ Partial Public Class Procedura_guidata
         Dim s As String = ra_values(ra_index)
         Dim baudIndex As Integer = Int32.Parse(s.Substring(0, s.IndexOf(",")))
         s = s.Substring(s.IndexOf(",") + 1)
-        If checkConnected(ricautComs(ricautIndCom), 9600, 0, 1) Then
-            If check_fw_rel(ricautComs(ricautIndCom), 9600, 0, 1) Then
+        If Not ra_newAddr Then
+            ' The first probe of an entry starts at the low end of its "min-max" address range.
+            s = s.Substring(s.IndexOf(",") + 1)
+            ra_addr = CInt(s.Substring(0, s.IndexOf("-")))
+            ra_addr_max = CInt(s.Substring(s.IndexOf("-") + 1))
+            ra_newAddr = True
+        End If
+        If checkConnected(ricautComs(ricautIndCom), 9600, 0, ra_addr) Then
+            If check_fw_rel(ricautComs(ricautIndCom), 9600, 0, ra_addr) Then
+                ricautAddr = ra_addr
                 Timer2.Stop()
                 stato = 7
                 btnIndietro.Enabled = True

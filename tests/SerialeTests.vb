@@ -6,7 +6,8 @@ Public Class SerialeTests
     <Fact>
     Sub J2_AutomaticSearch_ConnectsRejectsOldFirmwareAndReportsNotFound()
         Using r As New Risponditore(), f As Procedura_guidata = Avvia()
-            Using New Strumento()
+            ' Another address of the search's range, and an identity whose low byte is set.
+            Using New Strumento("address=3", "0=22976")
                 Connetti(f)
                 Assert.Equal(Testi.StConnesso & "2700", f.txtStato.Text)
             End Using
@@ -18,7 +19,7 @@ Public Class SerialeTests
             Assert.Equal(Testi.FwError, r.Messaggi(0))
             Assert.Same(f.btnRicercaAut.Parent, Pagina(f))
             f.btnRicercaAut.PerformClick()
-            Assert.True(Attendi(Function() r.Messaggi.Count = 2, 60))
+            Assert.True(Attendi(Function() r.Messaggi.Count = 2, 120))
             Assert.Equal(Testi.NonTrovatoZ, r.Messaggi(1))
             Assert.Same(f.btnRicercaAut.Parent, Pagina(f))
         End Using
@@ -84,7 +85,7 @@ Public Class SerialeTests
         Dim acceso As Func(Of PictureBox, Boolean) = Function(p) CType(p.BackgroundImage, Drawing.Bitmap).GetPixel(8, 8).G > 150
         Using r As New Risponditore(), f As Procedura_guidata = Avvia()
             Dim leds() As PictureBox = {f.PictureBoxErroreEeeprom, f.PictureBoxErroreNTC, f.PictureBoxErroreBurn, f.picLedErroreRangeUP, f.picLedErroreRangeDOWN, f.PictureBoxAllarme1, f.PictureBoxAllarme2}
-            Using New Strumento("2=3", "133=f25.5", "111=f1.5", "113=f0.5", "109=f2", "117=f100.5", "125=f1.5", "127=f2.5", "100=2052")
+            Using New Strumento("address=3", "2=3", "133=f25.5", "111=f1.5", "113=f0.5", "109=f2", "117=f100.5", "125=f1.5", "127=f2.5", "100=2052")
                 Connetti(f)
                 f.btnTestCfg.PerformClick()
                 Assert.True(Attendi(Function() f.tbMisuraScalata4.Text <> ""))

@@ -1,11 +1,11 @@
 ' Stand-in for the Z113 instrument, a device this machine lacks: a Modbus RTU slave at address 1
-' on a serial port (the device side of the socat pair that stubs/z113-line makes). It holds
+' (or N, with the option address=N) on a serial port (the device side of the socat pair that stubs/z113-line makes). It holds
 ' registers 0-199 in memory: register 0 is 22784 (89 x 256), register 1 the firmware, 2700.
 ' Function 03 answers from the table, function 16 stores and echoes; another address gets no
 ' answer, a frame with a bad CRC is ignored, another function or a register beyond 199 gets an
 ' exception answer. It does nothing else of the instrument.
 '
-' Z113.exe <port> [register=value | register=fvalue] ...
+' Z113.exe <port> [address=N | register=value | register=fvalue] ...
 '   register=value sets one register; register=fvalue sets the register and the next one to a
 '   float, high word first (e.g. 133=f25.5).
 Imports System.IO.Ports
@@ -14,6 +14,7 @@ Imports System.Threading
 Public Module Strumento
 
     Public ReadOnly Registri(199) As Integer
+    Private indirizzo As Integer
     Private porta As SerialPort
     Private servitore As Thread
     Private attivo As Boolean
@@ -28,9 +29,14 @@ Public Module Strumento
         Array.Clear(Registri, 0, Registri.Length)
         Registri(0) = 89 * 256
         Registri(1) = 2700
+        indirizzo = 1
         For Each opzione As String In opzioni
-            Dim registro As Integer = CInt(opzione.Split("="c)(0))
             Dim valore As String = opzione.Split("="c)(1)
+            If opzione.StartsWith("address=") Then
+                indirizzo = CInt(valore)
+                Continue For
+            End If
+            Dim registro As Integer = CInt(opzione.Split("="c)(0))
             If valore.StartsWith("f") Then
                 Dim b() As Byte = BitConverter.GetBytes(Single.Parse(valore.Substring(1), Globalization.CultureInfo.InvariantCulture))
                 Registri(registro) = b(3) * 256 + b(2)
@@ -67,10 +73,10 @@ Public Module Strumento
     End Sub
 
     Private Sub Rispondi(ByVal t() As Byte)
-        If t.Length < 8 OrElse t(0) <> 1 OrElse Not Crc(t.Take(t.Length - 2)).SequenceEqual(t.Skip(t.Length - 2)) Then Return
+        If t.Length < 8 OrElse t(0) <> indirizzo OrElse Not Crc(t.Take(t.Length - 2)).SequenceEqual(t.Skip(t.Length - 2)) Then Return
         Dim inizio As Integer = t(2) * 256 + t(3)
         Dim quanti As Integer = t(4) * 256 + t(5)
-        Dim risposta As New List(Of Byte) From {1, t(1)}
+        Dim risposta As New List(Of Byte) From {CByte(indirizzo), t(1)}
         If (t(1) <> 3 AndAlso t(1) <> 16) OrElse inizio + quanti > Registri.Length Then
             risposta(1) = t(1) Or &H80
             risposta.Add(If(t(1) = 3 OrElse t(1) = 16, 2, 1))
