@@ -1,6 +1,7 @@
 ' Stand-in for the Z113 instrument, a device this machine lacks: a Modbus RTU slave at address 1
-' (or N, with the option address=N) on a serial port (the device side of the socat pair that stubs/z113-line makes). It holds
-' registers 0-199 in memory: register 0 is 22784 (89 x 256), register 1 the firmware, 2700.
+' (or N, with the option address=N) on a serial port (the device side of the socat pair that
+' stubs/z113-line makes). It holds registers 0-199 in memory: register 0 is 22784 (89 x 256),
+' register 1 the firmware, 2700.
 ' Function 03 answers from the table, function 16 stores and echoes; another address gets no
 ' answer, a frame with a bad CRC is ignored, another function or a register beyond 199 gets an
 ' exception answer. It does nothing else of the instrument.
