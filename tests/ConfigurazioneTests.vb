@@ -9,7 +9,7 @@ Public Class ConfigurazioneTests
     End Function
 
     <Fact>
-    Sub J4_NewConfiguration_LoadsDefaultsAndWalksThePages()
+    Sub NewConfiguration_LoadsDefaultsAndWalksThePages()
         Using r As New Risponditore(), f As Procedura_guidata = NuovaConfigurazione()
             Assert.Empty(r.Messaggi)
             Assert.Equal({"3", "1", "5", "0", "1", "0", "0", "0", "1", "0", "2", "2", "800", "0", "1000", "100", "0", "0", "0", "0", "0", "1000", "0", "0"}, Configurazione(f))
@@ -29,7 +29,7 @@ Public Class ConfigurazioneTests
     End Sub
 
     <Fact>
-    Sub J5_J7_SavedFileLoadsBackControlByControl_BadFileShowsError()
+    Sub SavedFileLoadsBackControlByControl_BadFileShowsError()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".z113")
         Dim attesi() As String
         Using r As New Risponditore() With {.File = file}, f As Procedura_guidata = NuovaConfigurazione()

@@ -7,7 +7,7 @@ Public Class MenuTests
     End Function
 
     <Fact>
-    Sub J11_Language_ChoiceLandsInSettingsAndNextStartIsItalian()
+    Sub Language_ChoiceLandsInSettingsAndNextStartIsItalian()
         Using r As New Risponditore() With {.Lingua = 1}, f As Procedura_guidata = Avvia()
             f.inifile = FileTemporaneo(".ini")
             f.LinguaToolStripMenuItem1.PerformClick()
@@ -27,7 +27,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Sub J12_CheckForUpdate_NewerAsksOlderIsUpToDateNoFeedFails()
+    Sub CheckForUpdate_NewerAsksOlderIsUpToDateNoFeedFails()
         Using r As New Risponditore(False), f As Procedura_guidata = Avvia()
             f.inifile = FileTemporaneo(".ini")
             Dim feed As String = FileTemporaneo(".xml")
@@ -44,7 +44,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Sub J14_Exit_AsksAndCancelKeepsTheWindow()
+    Sub Exit_AsksAndCancelKeepsTheWindow()
         Dim f As Procedura_guidata = Avvia()
         Using r As New Risponditore(False, True)
             f.ExitToolStripMenuItem.PerformClick()
@@ -56,7 +56,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Sub J15_HomeStopsTheSearchAndBackToMenuShowsTheMenu()
+    Sub HomeStopsTheSearchAndBackToMenuShowsTheMenu()
         Using r As New Risponditore(), f As Procedura_guidata = Avvia()
             f.btnAvanti.PerformClick()
             f.btnRicercaAut.PerformClick()
@@ -75,7 +75,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Sub J16_EasySetupInit_LeavesOnlyTheFileMenu()
+    Sub EasySetupInit_LeavesOnlyTheFileMenu()
         Using f As Procedura_guidata = Avvia()
             f.EasySetupInit()
             Assert.Equal({f.FileToolStripMenuItem1}, f.MenuStrip1.Items.Cast(Of ToolStripItem)())

@@ -3,7 +3,7 @@ Imports Controlli
 Public Class ProceduraTests
 
     <Fact>
-    Sub J1_Start_ShowsPageZeroThenNextGoesToPageOne()
+    Sub Start_ShowsPageZeroThenNextGoesToPageOne()
         Using f As Procedura_guidata = Avvia()
             Assert.Same(f.Label_version.Parent, Pagina(f))
             Assert.Matches("^VER \d+\.\d+$", f.Label_version.Text)
@@ -14,7 +14,7 @@ Public Class ProceduraTests
     End Sub
 
     <Fact>
-    Sub J3_Offline_ShowsMenuWithInstrumentButtonsDisabled()
+    Sub Offline_ShowsMenuWithInstrumentButtonsDisabled()
         Using f As Procedura_guidata = Avvia()
             f.btnAvanti.PerformClick()
             f.btnOffline.PerformClick()

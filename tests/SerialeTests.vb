@@ -4,7 +4,7 @@ Imports Controlli
 Public Class SerialeTests
 
     <Fact>
-    Sub J2_AutomaticSearch_ConnectsRejectsOldFirmwareAndReportsNotFound()
+    Sub AutomaticSearch_ConnectsRejectsOldFirmwareAndReportsNotFound()
         Using r As New Risponditore(), f As Procedura_guidata = Avvia()
             ' Another address of the search's range, and an identity whose low byte is set.
             Using New Strumento("address=3", "0=22976")
@@ -26,7 +26,7 @@ Public Class SerialeTests
     End Sub
 
     <Fact>
-    Sub J6_J8_J9_SentConfigurationReadsBack_SilentInstrumentShowsErrors()
+    Sub SentConfigurationReadsBack_SilentInstrumentShowsErrors()
         Using r As New Risponditore(), f As Procedura_guidata = Avvia()
             Dim attesi() As String
             Using New Strumento()
@@ -62,7 +62,7 @@ Public Class SerialeTests
     End Sub
 
     <Fact>
-    Sub J9_AfterLoadingOffline_SendGoesToPageOneAndChangeToPageThree()
+    Sub AfterLoadingOffline_SendGoesToPageOneAndChangeToPageThree()
         Using r As New Risponditore(), f As Procedura_guidata = Avvia()
             r.File = Procedura_guidata.default_ini
             f.btnAvanti.PerformClick()
@@ -81,7 +81,7 @@ Public Class SerialeTests
     End Sub
 
     <Fact>
-    Sub J10_TestPage_ShowsMeasuresAndLeds_LostInstrumentReturnsToPageOne()
+    Sub TestPage_ShowsMeasuresAndLeds_LostInstrumentReturnsToPageOne()
         Dim acceso As Func(Of PictureBox, Boolean) = Function(p) CType(p.BackgroundImage, Drawing.Bitmap).GetPixel(8, 8).G > 150
         Using r As New Risponditore(), f As Procedura_guidata = Avvia()
             Dim leds() As PictureBox = {f.PictureBoxErroreEeeprom, f.PictureBoxErroreNTC, f.PictureBoxErroreBurn, f.picLedErroreRangeUP, f.picLedErroreRangeDOWN, f.PictureBoxAllarme1, f.PictureBoxAllarme2}
