@@ -59,17 +59,17 @@ Partial Class Procedura_guidata
     Friend WithEvents Label207 As System.Windows.Forms.Label
     Friend WithEvents NumericUpDown32 As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label208 As System.Windows.Forms.Label
-    Friend WithEvents TabPage10 As DratefenTabPage
+    Friend WithEvents TabPage10 As Controlli.DratefenTabPage
     Friend WithEvents Label179 As System.Windows.Forms.Label
-    Friend WithEvents TabPage9 As DratefenTabPage
-    Friend WithEvents TabPage8 As DratefenTabPage
-    Friend WithEvents TabPage6 As DratefenTabPage
-    Friend WithEvents TabPage5 As DratefenTabPage
-    Friend WithEvents TabPage7 As DratefenTabPage
-    Friend WithEvents TabPage1 As DratefenTabPage
-    Friend WithEvents TabPage33 As DratefenTabPage
+    Friend WithEvents TabPage9 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage8 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage6 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage5 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage7 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage1 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage33 As Controlli.DratefenTabPage
     Friend WithEvents Label113 As System.Windows.Forms.Label
-    Friend WithEvents TabPage29 As DratefenTabPage
+    Friend WithEvents TabPage29 As Controlli.DratefenTabPage
     Friend WithEvents Label101 As System.Windows.Forms.Label
     Friend WithEvents Label37 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label

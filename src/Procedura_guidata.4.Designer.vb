@@ -4,14 +4,14 @@ Partial Class Procedura_guidata
     Friend WithEvents pBar3 As System.Windows.Forms.ProgressBar
     Friend WithEvents btnSendStrum As System.Windows.Forms.Button
     Friend WithEvents btnChangeCfg As System.Windows.Forms.Button
-    Friend WithEvents TabPage28 As EasyZ113.DratefenTabPage
+    Friend WithEvents TabPage28 As Controlli.DratefenTabPage
     Friend WithEvents Label100 As System.Windows.Forms.Label
     Friend WithEvents Label35 As System.Windows.Forms.Label
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents pBar2 As System.Windows.Forms.ProgressBar
     Friend WithEvents btnLoadStrum As System.Windows.Forms.Button
     Friend WithEvents btnLoadFile As System.Windows.Forms.Button
-    Friend WithEvents TabPage27 As EasyZ113.DratefenTabPage
+    Friend WithEvents TabPage27 As Controlli.DratefenTabPage
     Friend WithEvents Label125 As System.Windows.Forms.Label
     Friend WithEvents Label36 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
@@ -19,7 +19,7 @@ Partial Class Procedura_guidata
     Friend WithEvents btnTestCfg As System.Windows.Forms.Button
     Friend WithEvents btnModCfg As System.Windows.Forms.Button
     Friend WithEvents btnNuovaCfg As System.Windows.Forms.Button
-    Friend WithEvents TabPage26 As EasyZ113.DratefenTabPage
+    Friend WithEvents TabPage26 As Controlli.DratefenTabPage
     Friend WithEvents pBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents Btn_InviaCfg As System.Windows.Forms.Button
     Friend WithEvents Label46 As System.Windows.Forms.Label
@@ -28,19 +28,19 @@ Partial Class Procedura_guidata
     Friend WithEvents Label44 As System.Windows.Forms.Label
     Friend WithEvents Label42 As System.Windows.Forms.Label
     Friend WithEvents btnSaveCfgFile As System.Windows.Forms.Button
-    Friend WithEvents TabPage4 As EasyZ113.DratefenTabPage
-    Friend WithEvents TabPage3 As EasyZ113.DratefenTabPage
-    Friend WithEvents TabPage2 As EasyZ113.DratefenTabPage
-    Friend WithEvents GroupBoxIngresso1 As EasyZ113.DratefenGroupBox
+    Friend WithEvents TabPage4 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage3 As Controlli.DratefenTabPage
+    Friend WithEvents TabPage2 As Controlli.DratefenTabPage
+    Friend WithEvents GroupBoxIngresso1 As Controlli.DratefenGroupBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents CmbBoxInputType As System.Windows.Forms.ComboBox
     Friend WithEvents Label198 As System.Windows.Forms.Label
-    Friend WithEvents TabPage31 As EasyZ113.DratefenTabPage
+    Friend WithEvents TabPage31 As Controlli.DratefenTabPage
     Friend WithEvents Label107 As System.Windows.Forms.Label
     Friend WithEvents Label106 As System.Windows.Forms.Label
     Friend WithEvents btnStopRicAut As System.Windows.Forms.Button
     Friend WithEvents pBarRicercaAut As System.Windows.Forms.ProgressBar
-    Friend WithEvents TabPage30 As EasyZ113.DratefenTabPage
+    Friend WithEvents TabPage30 As Controlli.DratefenTabPage
     Friend WithEvents Label103 As System.Windows.Forms.Label
     Friend WithEvents Label104 As System.Windows.Forms.Label
     Friend WithEvents Label102 As System.Windows.Forms.Label
@@ -48,12 +48,12 @@ Partial Class Procedura_guidata
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents btnOffline As System.Windows.Forms.Button
     Friend WithEvents btnRicercaAut As System.Windows.Forms.Button
-    Friend WithEvents TabPage35 As EasyZ113.DratefenTabPage
+    Friend WithEvents TabPage35 As Controlli.DratefenTabPage
     Friend WithEvents Label124 As System.Windows.Forms.Label
     Friend WithEvents Label_version As System.Windows.Forms.Label
     Friend WithEvents Label123 As System.Windows.Forms.Label
-    Friend WithEvents Tab As EasyZ113.DratefenTabControl
-    Friend WithEvents TabPage11 As EasyZ113.DratefenTabPage
+    Friend WithEvents Tab As Controlli.DratefenTabControl
+    Friend WithEvents TabPage11 As Controlli.DratefenTabPage
     Friend WithEvents TabPage12 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage24 As System.Windows.Forms.TabPage
     Friend WithEvents Label7 As System.Windows.Forms.Label

@@ -8,7 +8,7 @@ Partial Class Procedura_guidata
     Friend WithEvents NumericUpDown4 As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label117 As System.Windows.Forms.Label
     Friend WithEvents Label64 As System.Windows.Forms.Label
-    Friend WithEvents GroupBoxUscita1 As DratefenGroupBox
+    Friend WithEvents GroupBoxUscita1 As Controlli.DratefenGroupBox
     Friend WithEvents LabelIsteresi1 As System.Windows.Forms.Label
     Friend WithEvents Label78 As System.Windows.Forms.Label
     Friend WithEvents Label45 As System.Windows.Forms.Label
@@ -16,10 +16,10 @@ Partial Class Procedura_guidata
     Friend WithEvents Label53 As System.Windows.Forms.Label
     Friend WithEvents Label56 As System.Windows.Forms.Label
     Friend WithEvents ComboBox_Reiezione As System.Windows.Forms.ComboBox
-    Friend WithEvents DratefenGroupBox_TC_CJ As DratefenGroupBox
+    Friend WithEvents DratefenGroupBox_TC_CJ As Controlli.DratefenGroupBox
     Friend WithEvents ComboBox_ColdJunction As System.Windows.Forms.ComboBox
     Friend WithEvents Label_GiuntoFreddo_CorrenteAttiva As System.Windows.Forms.Label
-    Friend WithEvents GroupBoxBurn As DratefenGroupBox
+    Friend WithEvents GroupBoxBurn As Controlli.DratefenGroupBox
     Friend WithEvents Label40 As System.Windows.Forms.Label
     Friend WithEvents Label47 As System.Windows.Forms.Label
     Friend WithEvents ComboBox6 As System.Windows.Forms.ComboBox
@@ -33,7 +33,7 @@ Partial Class Procedura_guidata
     Friend WithEvents NumericUpDown20 As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label82 As System.Windows.Forms.Label
     Friend WithEvents Label_Filtraggio As System.Windows.Forms.Label
-    Friend WithEvents gbTestConf1 As DratefenGroupBox
+    Friend WithEvents gbTestConf1 As Controlli.DratefenGroupBox
     Friend WithEvents PictureBoxErroreNTC As System.Windows.Forms.PictureBox
     Friend WithEvents Label86 As System.Windows.Forms.Label
     Friend WithEvents PictureBoxErroreEeeprom As System.Windows.Forms.PictureBox
@@ -60,7 +60,7 @@ Partial Class Procedura_guidata
     Friend WithEvents ComboBoxComportamentoBurn As System.Windows.Forms.ComboBox
     Friend WithEvents Label_VienePortatoA As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents GroupBoxUscita2 As DratefenGroupBox
+    Friend WithEvents GroupBoxUscita2 As Controlli.DratefenGroupBox
     Friend WithEvents LabelSogliaLow2 As System.Windows.Forms.Label
     Friend WithEvents Label63 As System.Windows.Forms.Label
     Friend WithEvents LabelSogliaHigh2 As System.Windows.Forms.Label

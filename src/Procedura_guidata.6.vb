@@ -20,7 +20,7 @@ Partial Public Class Procedura_guidata
     Friend WithEvents LabelValoreSogliaLow2 As System.Windows.Forms.Label
     Friend WithEvents LabelValoreSogliaHigh2 As System.Windows.Forms.Label
     Friend WithEvents LabelValoreIsteresi2 As System.Windows.Forms.Label
-    Friend WithEvents GroupBoxAnalisiRange As EasyZ113.DratefenGroupBox
+    Friend WithEvents GroupBoxAnalisiRange As Controlli.DratefenGroupBox
     Friend WithEvents LabelValoreMinInput As System.Windows.Forms.Label
     Friend WithEvents LabelValoreMaxInput As System.Windows.Forms.Label
 
