@@ -76,9 +76,6 @@ Partial Public Class Procedura_guidata
     Dim offline As Boolean = False
     Dim TestCfg_EseguiResetZ170 As Boolean = False
 
-    Friend WithEvents PictureBoxAllarme2 As System.Windows.Forms.PictureBox
-    Friend WithEvents picLedErroreRangeDOWN As System.Windows.Forms.PictureBox
-
 
 #Region "FINESTRE GUI"
 

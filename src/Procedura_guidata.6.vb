@@ -1,29 +1,6 @@
 Partial Public Class Procedura_guidata
     Inherits System.Windows.Forms.Form
 
-    'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' components stays Nothing when the designer added no components, so it is checked before
-        ' use.
-        If disposing AndAlso components IsNot Nothing Then
-            components.Dispose()
-        End If
-        ' The base Dispose runs in every case, including when disposing is False.
-        MyBase.Dispose(disposing)
-    End Sub
-
-    'Richiesto da Progettazione Windows Form
-    Private components As System.ComponentModel.IContainer
-
-    Friend WithEvents LabelValoreIsteresi1 As System.Windows.Forms.Label
-    Friend WithEvents LabelValoreSogliaLow2 As System.Windows.Forms.Label
-    Friend WithEvents LabelValoreSogliaHigh2 As System.Windows.Forms.Label
-    Friend WithEvents LabelValoreIsteresi2 As System.Windows.Forms.Label
-    Friend WithEvents GroupBoxAnalisiRange As Controlli.DratefenGroupBox
-    Friend WithEvents LabelValoreMinInput As System.Windows.Forms.Label
-    Friend WithEvents LabelValoreMaxInput As System.Windows.Forms.Label
-
     ''' <summary>
     ''' Moves a live range to the new limits the way a NumericUpDown does: the upper limit is
     ''' applied first, then the lower, and after each step the low limit and the value are kept

@@ -13,24 +13,6 @@ Partial Public Class Procedura_guidata
     Dim ricautParity As Integer
     Dim ricautAddr As Integer
 
-    Friend WithEvents NumericUpDownSogliaLow1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownSogliaHigh1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownIsteresi1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBoxOutType1 As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDownSogliaLow2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownSogliaHigh2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownIsteresi2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBoxOutType2 As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBoxAlarmType2 As System.Windows.Forms.ComboBox
-    Friend WithEvents NumericUpDownDelayRecovery1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownDelayShoot1 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownDelayRecovery2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownDelayShoot2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownStartInputValue As System.Windows.Forms.NumericUpDown
-    Friend WithEvents NumericUpDownStopInputValue As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ComboBoxComportamentoFail As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBoxFail As System.Windows.Forms.ComboBox
-
     Public Shared sezGenerale As String = "GENERAL"
     Public Shared sezHelp As String = "HELP-"
     Public Shared keyWkDir As String = "WORKING DIR"
