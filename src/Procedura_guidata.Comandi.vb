@@ -80,10 +80,9 @@ Partial Public Class Procedura_guidata
 #Region "FINESTRE GUI"
 
     Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
-        Dim finestra_attuale As IntPtr = IntPtr.Zero
         ' Polling runs only while this application's window is the active one, so the device is
         ' not queried while the user works elsewhere.
-        finestra_attuale = GetActiveWindow()
+        Dim finestra_attuale As IntPtr = GetActiveWindow()
         If finestra_applicazione = finestra_attuale Then
             Try
                 'Controllo se la comunicazione ModBUS � ancora attiva
@@ -94,18 +93,15 @@ Partial Public Class Procedura_guidata
                     visualizzaMsg(My.Resources.CambioParModbus)
                     Me.txtStato.Text = My.Resources.StNonConnesso
                     stato = 1
-                    Me.txtStato.Text = My.Resources.StNonConnesso
                     Me.btnAvanti.Enabled = False
                     Me.btnIndietro.Enabled = False
                     nuovaTab()
                     Exit Sub
                 End If
 
-                Dim arryVal() As Integer = New Integer(4) {}
-
                 ' Register 2 holds the input type index, which drives both the combo box and the
                 ' register selection below.
-                arryVal = mRtu.Read_Holding_Registers(2, 1)
+                Dim arryVal() As Integer = mRtu.Read_Holding_Registers(2, 1)
 
                 If arryVal.Length = 0 Then
                     rcvModbusError(Nothing)

@@ -128,7 +128,6 @@ Partial Public Class Procedura_guidata
 
             'scrittura registro 2
             Dim payload(4) As Int32
-            Dim rsp_data(4) As Byte          'non usato
             pBar1.Value = 0
 
             payload(0) = CmbBoxInputType.SelectedIndex
@@ -142,7 +141,7 @@ Partial Public Class Procedura_guidata
 
             ' Output 1 type goes in the high byte and output 2 type in the low byte. For example,
             ' indices 2 and 1 give 513. receiveModbus splits register 3 back the same way.
-            payload(0) = CInt(ComboBoxOutType1.SelectedIndex * 256.0 + ComboBoxOutType2.SelectedIndex)
+            payload(0) = ComboBoxOutType1.SelectedIndex * 256 + ComboBoxOutType2.SelectedIndex
             If (mRtu.Write_Multiple_Register(3, 1, payload)).Length = 0 Then
                 sendModbusError(Nothing, sh)
                 Return False
@@ -180,7 +179,7 @@ Partial Public Class Procedura_guidata
 
             ' Same layout as register 3: alarm 1 type in the high byte, alarm 2 type in the low
             ' byte.
-            payload(0) = CInt(ComboBoxAlarmType1.SelectedIndex * 256)
+            payload(0) = ComboBoxAlarmType1.SelectedIndex * 256
             payload(0) += ComboBoxAlarmType2.SelectedIndex
             If (mRtu.Write_Multiple_Register(6, 1, payload)).Length = 0 Then
                 sendModbusError(Nothing, sh)
@@ -312,8 +311,7 @@ Partial Public Class Procedura_guidata
     ''' differ from what was sent.
     ''' </summary>
     Private Sub setFloat(ByRef reply As Int32(), ind As Integer, s As Single)
-        Dim bt() As Byte
-        bt = BitConverter.GetBytes(s)
+        Dim bt() As Byte = BitConverter.GetBytes(s)
         reply(ind + 1) = bt(1) * 256 + bt(0)
         reply(ind + 0) = bt(3) * 256 + bt(2)
     End Sub
@@ -367,7 +365,7 @@ Partial Public Class Procedura_guidata
         ' Bits 3 to 7 of dipsw1 must give a value from 1 to 23, and the low three bits of both
         ' switches must be nonzero. For example, dipsw1 = &H11 gives 2 and 1, which passes if
         ' dipsw2 And 7 is also nonzero.
-        If ((dipsw1 And &HF8)) / &H8 <> 0 AndAlso ((dipsw1 And &HF8)) / &H8 < 24 AndAlso _
+        If (dipsw1 And &HF8) / &H8 <> 0 AndAlso (dipsw1 And &HF8) / &H8 < 24 AndAlso _
             (dipsw1 And &H7) <> 0 AndAlso (dipsw2 And &H7) <> 0 Then
             Return True
         End If
@@ -418,7 +416,7 @@ Partial Public Class Procedura_guidata
             ' High byte goes to output 1 and low byte to output 2, mirroring the packing of
             ' register 3 in sendModbus.
             ComboBoxOutType1.SelectedIndex = reply(0) \ 256
-            ComboBoxOutType2.SelectedIndex = CInt(reply(0) And &HFF)
+            ComboBoxOutType2.SelectedIndex = reply(0) And &HFF
 
             reply = mRtu.Read_Holding_Registers(4, 1)
             If reply.Length = 0 Then
@@ -426,7 +424,7 @@ Partial Public Class Procedura_guidata
                 Return False
             End If
             ComboBox_ColdJunction.SelectedIndex = reply(0) \ 256
-            TrackBar_Filtraggio.Value = CInt(reply(0) And &HFF)
+            TrackBar_Filtraggio.Value = reply(0) And &HFF
             pBar2.Value = 28
 
             reply = mRtu.Read_Holding_Registers(5, 1)
@@ -468,7 +466,7 @@ Partial Public Class Procedura_guidata
                 Return False
             End If
             ComboBoxAlarmType1.SelectedIndex = reply(0) \ 256
-            ComboBoxAlarmType2.SelectedIndex = CInt(reply(0) And &HFF)
+            ComboBoxAlarmType2.SelectedIndex = reply(0) And &HFF
 
 
             pBar2.Value = 42

@@ -232,7 +232,7 @@ Partial Public Class Procedura_guidata
         ' Indices 3 to 10 are exactly the thermocouple types listed in AggiornaTestConfigurazione.
         ' Only they use cold-junction settings. If a type is added or reordered, this range must
         ' move with it.
-        If (((CmbBoxInputType.SelectedIndex >= 3) And (CmbBoxInputType.SelectedIndex <= 10))) Then
+        If (CmbBoxInputType.SelectedIndex >= 3) And (CmbBoxInputType.SelectedIndex <= 10) Then
             DratefenGroupBox_TC_CJ.Enabled = True
         Else
             DratefenGroupBox_TC_CJ.Enabled = False

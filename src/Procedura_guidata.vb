@@ -229,8 +229,7 @@ Partial Public Class Procedura_guidata
     End Sub
 
     Private Function ricercaOffline() As Boolean
-        Dim coms() As String = New String() {}
-        coms = mCom.Get_Serial()
+        Dim coms() As String = mCom.Get_Serial()
         Array.Sort(coms)
         System.Array.Reverse(coms)
         If coms.Length > 0 Then
@@ -313,8 +312,7 @@ Partial Public Class Procedura_guidata
             mRtu.nRetry = 1
             mRtu.Timeout = 300
             mRtu.Address = addr
-            Dim lettura_fw() As Int32 = New Int32() {}
-            lettura_fw = mRtu.Read_Holding_Registers(0, 1)
+            Dim lettura_fw() As Int32 = mRtu.Read_Holding_Registers(0, 1)
             If lettura_fw.Length = 1 Then
                 ' Register 0 identifies the instrument. The reply matches when its high byte is
                 ' 89, for example 22784 (89 × 256).
@@ -353,9 +351,8 @@ Partial Public Class Procedura_guidata
             mRtu.nRetry = 3
             mRtu.Timeout = 800
             mRtu.Address = addr
-            Dim lettura_fw1() As Int32 = New Int32() {}
             ' lettura fw
-            lettura_fw1 = mRtu.Read_Holding_Registers(1, 1)
+            Dim lettura_fw1() As Int32 = mRtu.Read_Holding_Registers(1, 1)
             If lettura_fw1.Length = 1 Then
                 ' fw is kept so that showStatoConnesso can display it after connecting.
                 fw = lettura_fw1(0)
