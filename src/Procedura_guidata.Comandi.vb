@@ -323,7 +323,7 @@ Partial Public Class Procedura_guidata
         showHelp()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles ButtonHome.Click
+    Private Sub ButtonHome_Click(sender As Object, e As EventArgs) Handles ButtonHome.Click
 
         ' All timers are stopped before returning to stato 1 so that no polling or port scan runs
         ' against the home tab.
@@ -337,7 +337,7 @@ Partial Public Class Procedura_guidata
         nuovaTab()
     End Sub
 
-    'Sub to convert the firmware version
+    'Sub to convert the version of the update feed
     Private Function convertVersionDratefen(s As String) As Version
         ' Expects at least four characters: the first is skipped and the next three become major,
         ' minor and build as single digits, with revision 0. For example, "V123" gives 1.2.3.0. A
@@ -346,7 +346,7 @@ Partial Public Class Procedura_guidata
         Return New Version(CInt(s.Substring(1, 1)), CInt(s.Substring(2, 1)), CInt(s.Substring(3, 1)), 0)
     End Function
 
-    'FIRMWARE UPDATE SECTION
+    'PROGRAM UPDATE SECTION
     Private Sub checkVersione()
         Dim versione As Version = Nothing
         Dim url As String = ""

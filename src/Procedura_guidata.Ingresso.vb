@@ -223,7 +223,7 @@ Partial Public Class Procedura_guidata
     End Sub
 
 
-    Private Sub ComboBoxIN1Type_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbBoxInputType.SelectedIndexChanged
+    Private Sub CmbBoxInputType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbBoxInputType.SelectedIndexChanged
 
         AggiornaInizioFineScalaIngresso()
 
