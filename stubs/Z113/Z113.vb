@@ -48,6 +48,8 @@ Public Module Strumento
         Next
         porta = New SerialPort(nomePorta, 9600, Parity.None, 8, StopBits.One) With {.ReadTimeout = 20}
         porta.Open()
+        ' What the program sent while no instrument listened is not a request to this one.
+        porta.DiscardInBuffer()
         attivo = True
         servitore = New Thread(AddressOf Servi) With {.IsBackground = True}
         servitore.Start()
